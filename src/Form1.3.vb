@@ -379,6 +379,8 @@ Partial Public Class Form1
         Me.TextBox4.Hide()
     End Sub
 
+    Private pagecount, mCurLine, mCurChar As Integer
+
     ' PRINTING A TEXTBOX & DATAGRID VIEW
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         '' PAGE NUMBER
