@@ -5,7 +5,7 @@ if ! dpkg -s $pkgs >/dev/null 2>&1; then
     apt-get update && DEBIAN_FRONTEND=noninteractive apt-get install -y $pkgs || return 1
 fi
 if [ -z "${DISPLAY:-}" ]; then
-    Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+    Xvfb :99 -screen 0 1600x1200x24 >/dev/null 2>&1 &
     export DISPLAY=:99
     sleep 2
 fi

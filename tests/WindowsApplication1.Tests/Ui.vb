@@ -35,10 +35,62 @@ Module Ui
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
-    ' Form1's default instance, shown as the program shows it at start.
+    ' A new default instance of Form1, shown as the program shows it at start.
     Public Function ShownForm1() As Global.WindowsApplication1.Form1
-        Dim f = Global.WindowsApplication1.My.MyProject.Forms.Form1
-        f.Show()
-        Return f
+        With Global.WindowsApplication1.My.MyProject.Forms
+            .LineChartDemo = Nothing
+            .Form4 = Nothing
+            .Form1 = Nothing
+            .Form1.Show()
+            Return .Form1
+        End With
+    End Function
+
+    ' Lets the message loop run, so that windows paint as they do for a user.
+    Public Sub Wait(ByVal milliseconds As Integer)
+        Dim stopAt As Date = Now.AddMilliseconds(milliseconds)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While Now < stopAt
+    End Sub
+
+    ' Runs action while a timer answers each modal dialog that it opens, in turn, with the next of
+    ' replies: the reply is typed into the dialog's text box (Nothing leaves it), then OK. Returns
+    ' the message of each dialog.
+    Public Function Answering(ByVal action As Action, ByVal ParamArray replies As String()) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim answered As New List(Of Form)
+        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.Modal AndAlso Not answered.Contains(f) Then
+                                           answered.Add(f)
+                                           seen.Add(MessageOf(f))
+                                           If seen.Count <= replies.Length AndAlso replies(seen.Count - 1) IsNot Nothing Then
+                                               Controls(f).OfType(Of TextBox)().First().Text = replies(seen.Count - 1)
+                                           End If
+                                           f.DialogResult = DialogResult.OK
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    Private Function MessageOf(ByVal f As Form) As String
+        Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If text IsNot Nothing Then Return CStr(text.GetValue(f))
+        Return String.Join(" ", Controls(f).OfType(Of Label)().Select(Function(l) l.Text))
+    End Function
+
+    Public Function Controls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Controls(c)))
     End Function
 End Module
