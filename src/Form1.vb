@@ -108,9 +108,9 @@ Partial Public Class Form1
             End If
 
             If RadioButton2.Checked = True Then
-                ' 22/7 approximates pi. The ram diameter in mm is halved and converted to metres,
-                ' then squared for the ram area and multiplied by the gauge reading.
-                DataGridView1.Item(1, i).Value = Format(22 / 7 * (((TextBox4.Text / 2) / 1000) ^ 2) * Val(DataGridView1.Item(1, i).Value), "0.0")
+                ' 22/7 approximates pi. The ram diameter in mm is halved and squared for the ram
+                ' area in mm², times the reading in MPa that is the force in N, and / 1000 gives kN.
+                DataGridView1.Item(1, i).Value = Format(22 / 7 * ((TextBox4.Text / 2) ^ 2) * Val(DataGridView1.Item(1, i).Value) / 1000, "0.0")
             End If
 
             ' Is = P / De^2 * 1000. For P = 5 and De = 50 this gives 5 / 2500 * 1000 = 2.0.
@@ -140,10 +140,11 @@ Partial Public Class Form1
 
         minmax = "0" 'I used minmax as minimum and maximum variable name.
 
-        For j = 0 To DataGridView1.Rows.Count - 1
+        For j = 0 To DataGridView1.Rows.Count - 2
 
-            ' Despite the heading, this keeps the largest value in TextBox11. Every cell that
-            ' raises the running value is set to 0.
+            ' Despite the heading, this keeps the largest value in TextBox11 and sets its cell to 0.
+            ' The grid is sorted descending, so only the first row raises the running value. The
+            ' scan stops at the last sample row, before the new-row placeholder.
             If DataGridView1.Item(4, j).Value > minmax Then
                 minmax = DataGridView1.Item(4, j).Value
                 TextBox11.Text = minmax
@@ -159,7 +160,7 @@ Partial Public Class Form1
 
         ' Cells already set to 0 cannot win, so this pass stores the largest value left in
         ' TextBox118.
-        For j = 0 To DataGridView1.Rows.Count - 1
+        For j = 0 To DataGridView1.Rows.Count - 2
 
             If DataGridView1.Item(4, j).Value > minmax Then
                 minmax = DataGridView1.Item(4, j).Value
@@ -177,15 +178,15 @@ Partial Public Class Form1
 
         k = Val(TextBox11.Text)
         Dim l As Integer
-        For l = 0 To DataGridView1.Rows.Count - 1
+        For l = DataGridView1.Rows.Count - 2 To 0 Step -1
             ' Cells taken by earlier passes are set to 10000, so they cannot win the smaller-than
             ' test.
             If DataGridView1.Item(4, l).Value = 0 Then
                 DataGridView1.Item(4, l).Value = 10000
 
             End If
-            ' k starts from the largest value, so any smaller cell replaces it. The last one kept
-            ' is the smallest remaining.
+            ' k starts from the largest value, and the scan runs up from the last sample row, where
+            ' the smallest values are, so only the smallest remaining replaces it and is set to 0.
             If DataGridView1.Item(4, l).Value < k Then
                 k = DataGridView1.Item(4, l).Value
 
@@ -203,7 +204,7 @@ Partial Public Class Form1
         k = Val(TextBox11.Text)
         ' This pass repeats the one above. Cells zeroed there become 10000, so it finds the next
         ' smallest and stores it in TextBox117.
-        For l = 0 To DataGridView1.Rows.Count - 1
+        For l = DataGridView1.Rows.Count - 2 To 0 Step -1
             If DataGridView1.Item(4, l).Value = 0 Then
                 DataGridView1.Item(4, l).Value = 10000
 
@@ -250,7 +251,7 @@ Partial Public Class Form1
         For m = 0 To DataGridView3.Rows.Count - 1
 
             If RadioButton2.Checked = True Then
-                DataGridView3.Item(2, m).Value = Format(22 / 7 * (((TextBox4.Text / 2) / 1000) ^ 2) * Val(DataGridView3.Item(2, m).Value), "0.0")
+                DataGridView3.Item(2, m).Value = Format(22 / 7 * ((TextBox4.Text / 2) ^ 2) * Val(DataGridView3.Item(2, m).Value) / 1000, "0.0")
             End If
 
             If RadioButton5.Checked = True Then
@@ -286,8 +287,9 @@ Partial Public Class Form1
 
         minmax2 = "0" 'I used minmax as minimum and maximum variable name.
 
-        For j2 = 0 To DataGridView3.Rows.Count - 1
-
+        For j2 = DataGridView3.Rows.Count - 2 To 0 Step -1
+            ' This grid is sorted ascending, so the two largest are searched from the last sample
+            ' row up.
             If DataGridView3.Item(7, j2).Value > minmax2 Then
                 minmax2 = DataGridView3.Item(7, j2).Value
                 TextBox15.Text = minmax2
@@ -301,7 +303,7 @@ Partial Public Class Form1
         ''' Find the maximum value for lump '''
         minmax2 = "0" 'I used minmax as minimum and maximum variable name.
 
-        For j2 = 0 To DataGridView3.Rows.Count - 1
+        For j2 = DataGridView3.Rows.Count - 2 To 0 Step -1
 
             If DataGridView3.Item(7, j2).Value > minmax2 Then
                 minmax2 = DataGridView3.Item(7, j2).Value
@@ -319,7 +321,7 @@ Partial Public Class Form1
 
         k2 = Val(TextBox15.Text)
         Dim l2 As Integer
-        For l2 = 0 To DataGridView3.Rows.Count - 1
+        For l2 = 0 To DataGridView3.Rows.Count - 2
             ' The same 10000 marker as in the diametral search keeps taken cells out of the
             ' smaller-than test.
             If DataGridView3.Item(7, l2).Value = 0 Then
@@ -344,7 +346,7 @@ Partial Public Class Form1
         ' k3 starts again from the largest value kept in TextBox15, so the second pass has its own
         ' running value.
         k3 = Val(TextBox15.Text)
-        For l2 = 0 To DataGridView3.Rows.Count - 1
+        For l2 = 0 To DataGridView3.Rows.Count - 2
             If DataGridView3.Item(7, l2).Value = 0 Then
                 DataGridView3.Item(7, l2).Value = 10000
 

@@ -43,8 +43,17 @@ Public Class GraphTests
     End Sub
 
     ' Opens the graph of a sheet named BH7 and hands back the window, its Save and Print items and
-    ' the name of the JPEG they write.
+    ' the name of the JPEG they write. Mono places each new window lower right of the last, and
+    ' its screen capture fails on a window that runs off the screen, so the window is moved to
+    ' the top left as a user would.
     Private Shared Function OpenGraph(ByVal lump As Boolean, ByRef save As ToolStripItem, ByRef print As ToolStripItem, ByRef jpeg As String) As Form
+        Dim graph As Form = OpenedGraph(lump, save, print, jpeg)
+        graph.Location = Point.Empty
+        Ui.Wait(500)
+        Return graph
+    End Function
+
+    Private Shared Function OpenedGraph(ByVal lump As Boolean, ByRef save As ToolStripItem, ByRef print As ToolStripItem, ByRef jpeg As String) As Form
         Dim f = Ui.ShownForm1()
         f.TextBox16.Text = "BH7"
         f.DataGridView1.Rows.Add("50", "5", "2.0", "1.0", "2.0")
@@ -54,14 +63,12 @@ Public Class GraphTests
             save = MyProject.Forms.Form4.SaveToolStripMenuItem
             print = MyProject.Forms.Form4.PrintToolStripMenuItem1
             jpeg = Folder & "BH7Lump Graph" & f.DateTimePicker1.Text & ".jpg"
-            Ui.Wait(500)
             Return MyProject.Forms.Form4
         End If
         f.Button5.PerformClick()
         save = MyProject.Forms.LineChartDemo.SaveToolStripMenuItem
         print = MyProject.Forms.LineChartDemo.PrintToolStripMenuItem1
         jpeg = Folder & "BH7Diametral Graph" & f.DateTimePicker1.Text & ".jpg"
-        Ui.Wait(500)
         Return MyProject.Forms.LineChartDemo
     End Function
 
