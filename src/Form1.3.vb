@@ -193,8 +193,14 @@ Partial Public Class Form1
         End If
 
 
-        ' Only the grid of the checked test type is written. The diametral grid comes first, then
-        ' RadioButton5's line, then the axial grid.
+        ' Only the grid of the checked test type is written. RadioButton5's line comes first, then
+        ' the diametral grid, then the axial grid, so either kind of file has its header on line 22.
+        If Me.RadioButton5.Checked = True Then
+            outputfile.WriteLine(Me.RadioButton5.Text)
+        Else
+            outputfile.WriteLine()
+        End If
+
         If Me.RadioButton3.Checked = True Then
             ' Headers of visible columns are followed by four spaces. The last column ends the
             ' line.
@@ -209,8 +215,9 @@ Partial Public Class Form1
             Next
 
             ' Each cell of a visible column is written. The last column's cell ends the row with
-            ' WriteLine, even when its value is Nothing.
+            ' WriteLine, even when its value is Nothing. The new-row placeholder is left out.
             For Each row As DataGridViewRow In Me.DataGridView1.Rows
+                If row.IsNewRow Then Continue For
                 For Each cell As DataGridViewCell In row.Cells
                     If Me.DataGridView1.Columns(cell.OwningColumn.Index).Visible Then
                         If cell.OwningColumn.Index = (Me.DataGridView1.Columns.Count - 1) Then
@@ -229,12 +236,6 @@ Partial Public Class Form1
             Next
         End If
 
-        If Me.RadioButton5.Checked = True Then
-            outputfile.WriteLine(Me.RadioButton5.Text)
-        Else
-            outputfile.WriteLine()
-        End If
-
 
         If Me.RadioButton4.Checked = True Then
             For Each column As DataGridViewColumn In Me.DataGridView3.Columns
@@ -248,6 +249,7 @@ Partial Public Class Form1
             Next
 
             For Each row As DataGridViewRow In Me.DataGridView3.Rows
+                If row.IsNewRow Then Continue For
                 For Each cell As DataGridViewCell In row.Cells
                     If Me.DataGridView3.Columns(cell.OwningColumn.Index).Visible Then
                         If cell.OwningColumn.Index = (Me.DataGridView3.Columns.Count - 1) Then

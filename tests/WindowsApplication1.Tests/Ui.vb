@@ -56,21 +56,28 @@ Module Ui
     End Sub
 
     ' Runs action while a timer answers each modal dialog that it opens, in turn, with the next of
-    ' replies: the reply is typed into the dialog's text box (Nothing leaves it), then OK. Returns
-    ' the message of each dialog.
+    ' replies: the reply is typed into the dialog's text box or file name box (Nothing leaves it),
+    ' then OK or Open. Returns the message of each dialog.
     Public Function Answering(ByVal action As Action, ByVal ParamArray replies As String()) As List(Of String)
         Dim seen As New List(Of String)
-        Dim answered As New List(Of Form)
+        Dim answered As New Dictionary(Of Form, Date)
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.Modal AndAlso Not answered.Contains(f) Then
-                                           answered.Add(f)
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       ' A dialog still open long after its answer is cancelled, so that the test fails rather than hangs.
+                                       If answered.ContainsKey(f) AndAlso Now > answered(f).AddSeconds(5) Then f.DialogResult = DialogResult.Cancel
+                                       If f.Modal AndAlso Not answered.ContainsKey(f) Then
+                                           answered.Add(f, Now)
                                            seen.Add(MessageOf(f))
-                                           If seen.Count <= replies.Length AndAlso replies(seen.Count - 1) IsNot Nothing Then
-                                               Controls(f).OfType(Of TextBox)().First().Text = replies(seen.Count - 1)
-                                           End If
-                                           f.DialogResult = DialogResult.OK
+                                           Dim reply = If(seen.Count <= replies.Length, replies(seen.Count - 1), Nothing)
+                                           Dim dialog = f
+                                           ' Answered from the message loop, so that a dialog the answer opens is answered too.
+                                           Host.BeginInvoke(New MethodInvoker(Sub()
+                                                                                  If reply IsNot Nothing Then
+                                                                                      Controls(dialog).First(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)).Text = reply
+                                                                                  End If
+                                                                                  If dialog.AcceptButton Is Nothing Then dialog.DialogResult = DialogResult.OK Else dialog.AcceptButton.PerformClick()
+                                                                              End Sub))
                                            Exit For
                                        End If
                                    Next
