@@ -389,7 +389,7 @@ Partial Public Class Form1
         Dim PrintFont As Font
         PrintFont = New Font("Microsoft Sans Serif", 10, System.Drawing.GraphicsUnit.Point)
         ' pagecount + 1 is the number of the page being drawn. The count rises only at the end of
-        ' the handler.
+        ' the handler, and goes back to 0 after the last page, so each print starts at PAGE 1.
         e.Graphics.DrawString("PAGE " & pagecount + 1, PrintFont, Brushes.Black, 700, 1050)
 
         '' OBJECTS
@@ -548,7 +548,7 @@ Partial Public Class Form1
         End If
 
         '' Page Count
-        pagecount = pagecount + 1
+        pagecount = If(e.HasMorePages, pagecount + 1, 0)
     End Sub
 
 

@@ -592,7 +592,7 @@ Partial Class Form1
         '
         'PrintPreviewDialog1
         '
-        Me.PrintPreviewDialog1.ClientSize = New System.Drawing.Size(800, 600)
+        Me.PrintPreviewDialog1.ClientSize = New System.Drawing.Size(800, 1000)
         Me.PrintPreviewDialog1.Name = "PrintPreviewDialog1"
         Me.PrintPreviewDialog1.Visible = False
         '

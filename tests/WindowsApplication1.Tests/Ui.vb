@@ -60,13 +60,16 @@ Module Ui
     ' then OK or Open. Returns the message of each dialog.
     Public Function Answering(ByVal action As Action, ByVal ParamArray replies As String()) As List(Of String)
         Dim seen As New List(Of String)
+        Dim shown As New Dictionary(Of Form, Date)
         Dim answered As New Dictionary(Of Form, Date)
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                        ' A dialog still open long after its answer is cancelled, so that the test fails rather than hangs.
                                        If answered.ContainsKey(f) AndAlso Now > answered(f).AddSeconds(5) Then f.DialogResult = DialogResult.Cancel
-                                       If f.Modal AndAlso Not answered.ContainsKey(f) Then
+                                       ' A dialog is answered once it has had time to show itself, as a user sees it.
+                                       If f.Modal AndAlso Not answered.ContainsKey(f) AndAlso Not shown.ContainsKey(f) Then shown.Add(f, Now)
+                                       If f.Modal AndAlso Not answered.ContainsKey(f) AndAlso Now > shown(f).AddMilliseconds(300) Then
                                            answered.Add(f, Now)
                                            seen.Add(MessageOf(f))
                                            Dim reply = If(seen.Count <= replies.Length, replies(seen.Count - 1), Nothing)
