@@ -1,51 +1,31 @@
 Imports System.IO
+Imports System.Windows.Forms.DataVisualization.Charting
 Imports WindowsApplication1.My
 
 Public Class GraphTests
     Private Const Folder As String = "C:\Rock Engineering\Applications\Pointload Calculator\"
 
-    <Fact>
-    Public Sub DiametralGraphPlotsColumn4AndBackReturnsToTheSheet()
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub GraphPlotsItsGridsIs50AndBackReturnsToTheSheet(ByVal lump As Boolean)
         Ui.Run(Sub()
-                   Dim f = Ui.ShownForm1()
-                   f.DataGridView1.Rows.Add("50", "5", "2.0", "1.0", "2.0")
-                   f.DataGridView1.Rows.Add("40", "7", "4.4", "0.9", "4.0")
-                   f.Button5.PerformClick()
-                   Dim graph = MyProject.Forms.LineChartDemo
+                   Dim save As ToolStripItem = Nothing, print As ToolStripItem = Nothing, jpeg As String = Nothing
+                   Dim graph = OpenedGraph(lump, save, print, jpeg)
+                   Dim f = MyProject.Forms.Form1
                    Assert.False(f.Visible)
                    Assert.True(graph.Visible)
-                   Dim points = graph.Chart1.Series("Diametral").Points
-                   Assert.Equal({2.0, 4.0, 0.0}, points)
-                   graph.Button1.PerformClick()
+                   Dim points = Ui.Controls(graph).OfType(Of Chart)().Single().Series(If(lump, "Lump", "Diametral")).Points
+                   Assert.Equal(If(lump, {3.5, 4.5, 0.0}, {2.0, 4.0, 0.0}), points)
+                   Ui.Controls(graph).OfType(Of Button)().Single().PerformClick()
                    Assert.Empty(points)
                    Assert.True(f.Visible)
                    Assert.True(graph.IsDisposed)
                End Sub)
     End Sub
 
-    <Fact>
-    Public Sub LumpGraphPlotsColumn7AndBackReturnsToTheSheet()
-        Ui.Run(Sub()
-                   Dim f = Ui.ShownForm1()
-                   f.DataGridView3.Rows.Add("50", "40", "10", "", "", "", "", "3.5")
-                   f.DataGridView3.Rows.Add("45", "40", "12", "", "", "", "", "4.5")
-                   f.Button7.PerformClick()
-                   Dim graph = MyProject.Forms.Form4
-                   Assert.False(f.Visible)
-                   Assert.True(graph.Visible)
-                   Dim points = graph.Chart1.Series("Lump").Points
-                   Assert.Equal({3.5, 4.5, 0.0}, points)
-                   graph.Button1.PerformClick()
-                   Assert.Empty(points)
-                   Assert.True(f.Visible)
-                   Assert.True(graph.IsDisposed)
-               End Sub)
-    End Sub
-
-    ' Opens the graph of a sheet named BH7 and hands back the window, its Save and Print items and
-    ' the name of the JPEG they write. Mono places each new window lower right of the last, and
-    ' its screen capture fails on a window that runs off the screen, so the window is moved to
-    ' the top left as a user would.
+    ' Mono places each new window lower right of the last, and its screen capture fails on a
+    ' window that runs off the screen, so the window is moved to the top left as a user would.
     Private Shared Function OpenGraph(ByVal lump As Boolean, ByRef save As ToolStripItem, ByRef print As ToolStripItem, ByRef jpeg As String) As Form
         Dim graph As Form = OpenedGraph(lump, save, print, jpeg)
         graph.Location = Point.Empty
@@ -53,11 +33,15 @@ Public Class GraphTests
         Return graph
     End Function
 
+    ' Opens the graph of a sheet named BH7 with Diametral Graph or Lump Graph and hands back the
+    ' window, its Save and Print items and the name of the JPEG they write.
     Private Shared Function OpenedGraph(ByVal lump As Boolean, ByRef save As ToolStripItem, ByRef print As ToolStripItem, ByRef jpeg As String) As Form
         Dim f = Ui.ShownForm1()
         f.TextBox16.Text = "BH7"
         f.DataGridView1.Rows.Add("50", "5", "2.0", "1.0", "2.0")
+        f.DataGridView1.Rows.Add("40", "7", "4.4", "0.9", "4.0")
         f.DataGridView3.Rows.Add("50", "40", "10", "", "", "", "", "3.5")
+        f.DataGridView3.Rows.Add("45", "40", "12", "", "", "", "", "4.5")
         If lump Then
             f.Button7.PerformClick()
             save = MyProject.Forms.Form4.SaveToolStripMenuItem
