@@ -10,8 +10,7 @@ Public Class GraphTests
     <InlineData(True)>
     Public Sub GraphPlotsItsGridsIs50AndBackReturnsToTheSheet(ByVal lump As Boolean)
         Ui.Run(Sub()
-                   Dim save As ToolStripItem = Nothing, print As ToolStripItem = Nothing, jpeg As String = Nothing
-                   Dim graph = OpenedGraph(lump, save, print, jpeg)
+                   Dim graph = OpenGraph(lump)
                    Dim f = MyProject.Forms.Form1
                    Assert.False(f.Visible)
                    Assert.True(graph.Visible)
@@ -24,36 +23,30 @@ Public Class GraphTests
                End Sub)
     End Sub
 
-    ' Mono places each new window lower right of the last, and its screen capture fails on a
-    ' window that runs off the screen, so the window is moved to the top left as a user would.
-    Private Shared Function OpenGraph(ByVal lump As Boolean, ByRef save As ToolStripItem, ByRef print As ToolStripItem, ByRef jpeg As String) As Form
-        Dim graph As Form = OpenedGraph(lump, save, print, jpeg)
-        graph.Location = Point.Empty
-        Ui.Wait(500)
-        Return graph
-    End Function
-
-    ' Opens the graph of a sheet named BH7 with Diametral Graph or Lump Graph and hands back the
-    ' window, its Save and Print items and the name of the JPEG they write.
-    Private Shared Function OpenedGraph(ByVal lump As Boolean, ByRef save As ToolStripItem, ByRef print As ToolStripItem, ByRef jpeg As String) As Form
+    ' Opens the graph of a sheet named BH7 with Diametral Graph or Lump Graph. Mono places each
+    ' new window lower right of the last, and its screen capture fails on a window that runs off
+    ' the screen, so the window is moved to the top left as a user would.
+    Private Shared Function OpenGraph(ByVal lump As Boolean) As Form
         Dim f = Ui.ShownForm1()
         f.TextBox16.Text = "BH7"
         f.DataGridView1.Rows.Add("50", "5", "2.0", "1.0", "2.0")
         f.DataGridView1.Rows.Add("40", "7", "4.4", "0.9", "4.0")
         f.DataGridView3.Rows.Add("50", "40", "10", "", "", "", "", "3.5")
         f.DataGridView3.Rows.Add("45", "40", "12", "", "", "", "", "4.5")
-        If lump Then
-            f.Button7.PerformClick()
-            save = MyProject.Forms.Form4.SaveToolStripMenuItem
-            print = MyProject.Forms.Form4.PrintToolStripMenuItem1
-            jpeg = Folder & "BH7Lump Graph" & f.DateTimePicker1.Text & ".jpg"
-            Return MyProject.Forms.Form4
-        End If
-        f.Button5.PerformClick()
-        save = MyProject.Forms.LineChartDemo.SaveToolStripMenuItem
-        print = MyProject.Forms.LineChartDemo.PrintToolStripMenuItem1
-        jpeg = Folder & "BH7Diametral Graph" & f.DateTimePicker1.Text & ".jpg"
-        Return MyProject.Forms.LineChartDemo
+        If lump Then f.Button7.PerformClick() Else f.Button5.PerformClick()
+        Dim graph As Form = If(lump, CType(MyProject.Forms.Form4, Form), MyProject.Forms.LineChartDemo)
+        graph.Location = Point.Empty
+        Ui.Wait(500)
+        Return graph
+    End Function
+
+    ' The JPEG that the graph's Save and Print write.
+    Private Shared Function Jpeg(ByVal lump As Boolean) As String
+        Return Folder & "BH7" & If(lump, "Lump Graph", "Diametral Graph") & MyProject.Forms.Form1.DateTimePicker1.Text & ".jpg"
+    End Function
+
+    Private Shared Function MenuItem(ByVal graph As Form, ByVal text As String) As ToolStripItem
+        Return Ui.Controls(graph).OfType(Of MenuStrip)().Single().Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = text)
     End Function
 
     <Theory>
@@ -61,12 +54,11 @@ Public Class GraphTests
     <InlineData(True)>
     Public Sub SaveWritesAJpegShowingTheGraph(ByVal lump As Boolean)
         Ui.Run(Sub()
-                   Dim save As ToolStripItem = Nothing, print As ToolStripItem = Nothing, jpeg As String = Nothing
-                   OpenGraph(lump, save, print, jpeg)
-                   File.Delete(jpeg)
-                   Assert.Equal({"Graph successfully saved!"}, Ui.Answering(AddressOf save.PerformClick))
+                   Dim graph = OpenGraph(lump)
+                   File.Delete(Jpeg(lump))
+                   Assert.Equal({"Graph successfully saved!"}, Ui.Answering(AddressOf MenuItem(graph, "Save").PerformClick))
                    Dim seriesPixels As Integer = 0
-                   Using shot As New Bitmap(jpeg)
+                   Using shot As New Bitmap(Jpeg(lump))
                        For x As Integer = 0 To shot.Width - 1 Step 2
                            For y As Integer = 0 To shot.Height - 1 Step 2
                                Dim c = shot.GetPixel(x, y)
@@ -74,7 +66,7 @@ Public Class GraphTests
                            Next
                        Next
                    End Using
-                   File.Delete(jpeg)
+                   File.Delete(Jpeg(lump))
                    Assert.True(seriesPixels > 10, "the JPEG shows no series: " & seriesPixels)
                End Sub)
     End Sub
@@ -86,10 +78,9 @@ Public Class GraphTests
         Dim pdfs As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim before As Integer = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)
         Ui.Run(Sub()
-                   Dim save As ToolStripItem = Nothing, print As ToolStripItem = Nothing, jpeg As String = Nothing
-                   Dim graph = OpenGraph(lump, save, print, jpeg)
-                   print.PerformClick()
-                   File.Delete(jpeg)
+                   Dim graph = OpenGraph(lump)
+                   MenuItem(graph, "Print").PerformClick()
+                   File.Delete(Jpeg(lump))
                    Assert.Equal(FormBorderStyle.Sizable, graph.FormBorderStyle)
                    Assert.True(Ui.Controls(graph).OfType(Of MenuStrip)().Single().Visible)
                    Assert.True(Ui.Controls(graph).OfType(Of Button)().Single().Visible)

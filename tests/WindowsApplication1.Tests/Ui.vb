@@ -65,11 +65,14 @@ Module Ui
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       ' A dialog still open long after its answer is cancelled, so that the test fails rather than hangs.
-                                       If answered.ContainsKey(f) AndAlso Now > answered(f).AddSeconds(5) Then f.DialogResult = DialogResult.Cancel
-                                       ' A dialog is answered once it has had time to show itself, as a user sees it.
-                                       If f.Modal AndAlso Not answered.ContainsKey(f) AndAlso Not shown.ContainsKey(f) Then shown.Add(f, Now)
-                                       If f.Modal AndAlso Not answered.ContainsKey(f) AndAlso Now > shown(f).AddMilliseconds(300) Then
+                                       If Not f.Modal Then Continue For
+                                       If answered.ContainsKey(f) Then
+                                           ' Still open long after its answer: cancelled, so that the test fails rather than hangs.
+                                           If Now > answered(f).AddSeconds(5) Then f.DialogResult = DialogResult.Cancel
+                                       ElseIf Not shown.ContainsKey(f) Then
+                                           shown.Add(f, Now)
+                                       ElseIf Now > shown(f).AddMilliseconds(300) Then
+                                           ' Answered once it has had time to show itself, as a user sees it.
                                            answered.Add(f, Now)
                                            seen.Add(MessageOf(f))
                                            Dim reply = If(seen.Count <= replies.Length, replies(seen.Count - 1), Nothing)
