@@ -230,7 +230,8 @@ Partial Public Class Form1
         Next l
 
         Dim sum As Double
-        ' The sum only runs when the first row has a diameter.
+        ' The sum only runs when the first row has a diameter. Otherwise the mean is emptied, so an
+        ' earlier sheet's mean does not go into the strength.
         If DataGridView1.Item(0, 0).Value > "" Then
             For Each row As DataGridViewRow In DataGridView1.Rows
                 sum += row.Cells(4).Value
@@ -241,6 +242,8 @@ Partial Public Class Form1
             TextBox219.Text = DataGridView1.Rows.Count - 1 - 4
             ' Mean Is(50). For example, a total of 16.0 over 8 samples gives 2.0.
             TextBox320.Text = Format(Val(TextBox12.Text) / Val(TextBox219.Text), "0.0")
+        Else
+            TextBox320.Text = ""
         End If
 
 
@@ -382,6 +385,8 @@ Partial Public Class Form1
             ' Rows.Count - 1 less the four removed values, as for the diametral mean.
             TextBox627.Text = DataGridView3.Rows.Count - 1 - 4
             TextBox626.Text = Format(Val(TextBox629.Text) / Val(TextBox627.Text), "0.0")
+        Else
+            TextBox626.Text = ""
         End If
 
         ' The two means are added and then multiplied by K. Means of 2.0 and 2.5 with K = 22 give

@@ -78,6 +78,24 @@ Public Class CalculationTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub CalculateLeavesOutTheMeanOfAnEmptiedGrid()
+        Ui.Run(Sub()
+                   Dim f = Ui.ShownForm1()
+                   FillTwelveRows(f)
+                   f.TextBox3.Text = "22"
+                   f.RadioButton1.PerformClick()
+                   Ui.Answering(AddressOf f.Button3.PerformClick)
+                   f.ToolStripButton5.PerformClick()
+                   ' Lump rows only on the cleared sheet.
+                   FillTwelveRows(f)
+                   f.DataGridView1.Rows.Clear()
+                   f.TextBox3.Text = "22"
+                   Ui.Answering(AddressOf f.Button3.PerformClick)
+                   Assert.Equal({"5.0", "", "110"}, Texts(f.TextBox626, f.TextBox320, f.TextBox5))
+               End Sub)
+    End Sub
+
     <Theory>
     <InlineData("Tons", "2", "19.6")>
     <InlineData("MPa", "10", "10.2")>
