@@ -157,7 +157,9 @@ Partial Public Class Form1
 
 
         outputfile.WriteLine(Label2.Text)
-        outputfile.WriteLine(TextBox1.Text)
+        ' The notes box is multiline: its lines are joined into one line, so later values keep
+        ' their position.
+        outputfile.WriteLine(Join(TextBox1.Lines, " "))
 
         outputfile.WriteLine(TextBox3.Text)
 

@@ -11,7 +11,7 @@ Public Class SheetFileTests
         Dim grid = If(lump, f.DataGridView3, f.DataGridView1)
         f.TextBox16.Text = "BH1"
         f.TextBox8.Text = "Client A"
-        f.TextBox1.Text = "Core from 10 m"
+        f.TextBox1.Text = "Core from 10 m" & vbCrLf & "Sandstone, fresh."
         f.TextBox3.Text = "22"
         If lump Then f.RadioButton4.PerformClick() Else f.RadioButton3.PerformClick()
         For Each row In rows
@@ -31,7 +31,7 @@ Public Class SheetFileTests
                        Dim f = Ui.ShownForm1()
                        f.Button4.Hide()
                        Ui.Answering(AddressOf f.ToolStripButton3.PerformClick, file)
-                       Assert.Equal({"Client A", "Core from 10 m", "22"}, {f.TextBox8.Text, f.TextBox1.Text, f.TextBox3.Text})
+                       Assert.Equal({"Client A", "Core from 10 m Sandstone, fresh.", "22"}, {f.TextBox8.Text, f.TextBox1.Text, f.TextBox3.Text})
                        Assert.True(f.RadioButton3.Checked)
                        Assert.Equal(rows.Select(Function(r) String.Join("|", r)), RowTexts(f.DataGridView1))
                        Assert.True(f.Button4.Visible)
