@@ -212,9 +212,9 @@ Partial Public Class Form1
             ' file shorter than 120 lines therefore ends the loading here, just as a blank line
             ' does. Rows written after the first blank line are never loaded.
             If Line23 = "" Then Exit Sub
-            ' The separator is exactly two spaces, so "12.5  30  4.1" gives three cells. Three
-            ' spaces between values leave a leading space on the next value. Four spaces add an
-            ' empty cell between the two values. Values fill the columns from left to right.
+            ' The separator is exactly two spaces, as Save writes them after each cell, so
+            ' "12.5  30  4.1" gives three cells and an empty cell stays one cell. Values fill the
+            ' columns from left to right.
             Row = Split(Line23, "  ")
             DataGridView1.Rows.Add(Row)
             If Line24 = "" Then Exit Sub

@@ -216,8 +216,9 @@ Partial Public Class Form1
                 End If
             Next
 
-            ' Each cell of a visible column is written. The last column's cell ends the row with
-            ' WriteLine, even when its value is Nothing. The new-row placeholder is left out.
+            ' Each cell of a visible column is written, followed by the two spaces that Open splits
+            ' on, an empty cell too. The last column's cell ends the row with WriteLine, even when
+            ' its value is Nothing. The new-row placeholder is left out.
             For Each row As DataGridViewRow In Me.DataGridView1.Rows
                 If row.IsNewRow Then Continue For
                 For Each cell As DataGridViewCell In row.Cells
@@ -229,9 +230,9 @@ Partial Public Class Form1
                                 outputfile.WriteLine("")
                             End If
                         ElseIf (cell.Value IsNot Nothing) Then
-                            outputfile.Write((cell.Value.ToString + "   "))
+                            outputfile.Write((cell.Value.ToString + "  "))
                         Else
-                            outputfile.Write("" + "    ")
+                            outputfile.Write("" + "  ")
                         End If
                     End If
                 Next
@@ -261,9 +262,9 @@ Partial Public Class Form1
                                 outputfile.WriteLine("")
                             End If
                         ElseIf (cell.Value IsNot Nothing) Then
-                            outputfile.Write((cell.Value.ToString + "   "))
+                            outputfile.Write((cell.Value.ToString + "  "))
                         Else
-                            outputfile.Write("" + "    ")
+                            outputfile.Write("" + "  ")
                         End If
                     End If
                 Next

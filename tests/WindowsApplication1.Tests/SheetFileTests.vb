@@ -2,7 +2,7 @@ Imports System.IO
 
 Public Class SheetFileTests
     Private Shared Function RowTexts(ByVal grid As DataGridView) As String()
-        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value).Trim()))).ToArray()
+        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value)))).ToArray()
     End Function
 
     ' Fills a sheet named BH1, saves it and hands back the full name of the file written.
@@ -23,7 +23,8 @@ Public Class SheetFileTests
 
     <Fact>
     Public Sub DiametralSheetSavedAndOpenedComesBackWhole()
-        Dim rows = {New String() {"50", "5", "2.0", "1.0", "2.0"}, New String() {"40", "6", "3.8", "0.9", "3.4"}, New String() {"45", "7", "3.5", "1.0", "3.3"}}
+        ' Two lines of notes, and a first row as it stands before Calculate.
+        Dim rows = {New String() {"50", "5"}, New String() {"40", "6", "3.8", "0.9", "3.4"}, New String() {"45", "7", "3.5", "1.0", "3.3"}}
         Dim file As String = Nothing
         Ui.Run(Sub() file = SavedSheet(False, rows))
         Try
@@ -33,7 +34,7 @@ Public Class SheetFileTests
                        Ui.Answering(AddressOf f.ToolStripButton3.PerformClick, file)
                        Assert.Equal({"Client A", "Core from 10 m Sandstone, fresh.", "22"}, {f.TextBox8.Text, f.TextBox1.Text, f.TextBox3.Text})
                        Assert.True(f.RadioButton3.Checked)
-                       Assert.Equal(rows.Select(Function(r) String.Join("|", r)), RowTexts(f.DataGridView1))
+                       Assert.Equal({"50|5|||", "40|6|3.8|0.9|3.4", "45|7|3.5|1.0|3.3"}, RowTexts(f.DataGridView1))
                        Assert.True(f.Button4.Visible)
                    End Sub)
         Finally
