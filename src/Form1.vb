@@ -118,9 +118,10 @@ Partial Public Class Form1
             ' Size correction (D/50)^0.45, rounded to one decimal. D = 50 gives 1.0; D = 25 gives
             ' 0.732, shown as 0.7.
             DataGridView1.Item(3, i).Value = Format((Val(DataGridView1.Item(0, i).Value) / 50) ^ 0.45, "0.0")
-            ' Rounded to a whole number here. The search below uses 0 and 10000 in this column as
-            ' markers, and the loop at 205 rebuilds it.
-            DataGridView1.Item(4, i).Value = Format(Val(DataGridView1.Item(2, i).Value) * Val(DataGridView1.Item(3, i).Value), "0")
+            ' Rounded to one decimal, as the rebuilt column below, and kept as a number, so the sort
+            ' and the search compare numbers and the values taken out are those summed. The search
+            ' below uses 0 and 10000 in this column as markers, and the loop further down rebuilds it.
+            DataGridView1.Item(4, i).Value = Val(Format(Val(DataGridView1.Item(2, i).Value) * Val(DataGridView1.Item(3, i).Value), "0.0"))
         Next i
 
         ''' Sort data and eliminate minimum and maximum data ''' 
@@ -128,12 +129,14 @@ Partial Public Class Form1
 
         Dim a As Integer
         For a = 0 To DataGridView1.Rows.Count - 1
-            ' Every pass sorts the same column, so the order is settled after the first pass.
-            DataGridView1.Sort(Column3, System.ComponentModel.ListSortDirection.Descending)
+            ' Every pass sorts the same column, so the order is settled after the first pass. Rows
+            ' are compared by the number in column 4, largest first: the grid's own column sort
+            ' compares text, or on Mono only the whole part of a difference.
+            DataGridView1.Sort(Collections.Generic.Comparer(Of DataGridViewRow).Create(Function(x, y) Val(y.Cells(4).Value).CompareTo(Val(x.Cells(4).Value))))
         Next a
 
         ''' Find the minimum and maximum value for diametral   '''
-        Dim minmax As Integer
+        Dim minmax As Double
         Dim j As Integer
 
         ''' Find the minimum value for diametral '''
@@ -172,11 +175,13 @@ Partial Public Class Form1
             End If
         Next j
 
-        Dim k As Integer
+        Dim k As Double
 
         ''' Find the 2nd minimum value for diametral '''
 
-        k = Val(TextBox11.Text)
+        ' k starts at the marker value, above every Is(50), so the smallest remaining is found even
+        ' when it equals the largest.
+        k = 10000
         Dim l As Integer
         For l = DataGridView1.Rows.Count - 2 To 0 Step -1
             ' Cells taken by earlier passes are set to 10000, so they cannot win the smaller-than
@@ -185,8 +190,8 @@ Partial Public Class Form1
                 DataGridView1.Item(4, l).Value = 10000
 
             End If
-            ' k starts from the largest value, and the scan runs up from the last sample row, where
-            ' the smallest values are, so only the smallest remaining replaces it and is set to 0.
+            ' The scan runs up from the last sample row, where the smallest values are, so only the
+            ' smallest remaining replaces k and is set to 0.
             If DataGridView1.Item(4, l).Value < k Then
                 k = DataGridView1.Item(4, l).Value
 
@@ -201,7 +206,7 @@ Partial Public Class Form1
 
         ''' Find the 2nd maximum value for diametral '''
 
-        k = Val(TextBox11.Text)
+        k = 10000
         ' This pass repeats the one above. Cells zeroed there become 10000, so it finds the next
         ' smallest and stores it in TextBox117.
         For l = DataGridView1.Rows.Count - 2 To 0 Step -1
@@ -222,7 +227,7 @@ Partial Public Class Form1
         Next l
 
         ' This rebuilds columns 2 to 4 from diameter and force, which undoes the 0 and 10000
-        ' markers. Column 4 now keeps one decimal.
+        ' markers. Column 4 keeps one decimal, as text again.
         For l = 0 To DataGridView1.Rows.Count - 1
             DataGridView1.Item(2, l).Value = Format((Val(DataGridView1.Item(1, l).Value) / (Val(DataGridView1.Item(0, l).Value) ^ 2)) * 1000, "0.0")
             DataGridView1.Item(3, l).Value = Format((Val(DataGridView1.Item(0, l).Value) / 50) ^ 0.45, "0.0")
@@ -230,9 +235,10 @@ Partial Public Class Form1
         Next l
 
         Dim sum As Double
-        ' The sum only runs when the first row has a diameter. Otherwise the mean is emptied, so an
-        ' earlier sheet's mean does not go into the strength.
-        If DataGridView1.Item(0, 0).Value > "" Then
+        ' The sum only runs when the first row has a diameter and more than four samples are left
+        ' to average. Otherwise the mean is emptied, so an earlier sheet's mean, or a division by
+        ' none or fewer samples, does not go into the strength.
+        If DataGridView1.Item(0, 0).Value > "" And DataGridView1.Rows.Count - 1 > 4 Then
             For Each row As DataGridViewRow In DataGridView1.Rows
                 sum += row.Cells(4).Value
             Next
@@ -268,9 +274,9 @@ Partial Public Class Form1
             DataGridView3.Item(4, m).Value = Format((Val(DataGridView3.Item(3, m).Value)) ^ 0.5, "0.0")
             DataGridView3.Item(5, m).Value = Format((Val(DataGridView3.Item(2, m).Value) / (Val(DataGridView3.Item(4, m).Value) ^ 2)) * 1000, "0.0")
             DataGridView3.Item(6, m).Value = Format((Val(DataGridView3.Item(4, m).Value) / 50) ^ 0.45, "0.0")
-            ' Is(50) for the lump test, rounded to a whole number for the search, as in column 4
-            ' of the diametral grid.
-            DataGridView3.Item(7, m).Value = Format(Val(DataGridView3.Item(6, m).Value) * Val(DataGridView3.Item(5, m).Value), "0")
+            ' Is(50) for the lump test, rounded to one decimal and kept as a number for the sort and
+            ' the search, as in column 4 of the diametral grid.
+            DataGridView3.Item(7, m).Value = Val(Format(Val(DataGridView3.Item(6, m).Value) * Val(DataGridView3.Item(5, m).Value), "0.0"))
         Next m
 
         ''' Sort data and eliminate minimum and maximum data ''' 
@@ -278,12 +284,12 @@ Partial Public Class Form1
 
         Dim a2 As Integer
         For a2 = 0 To DataGridView3.Rows.Count - 1
-            ' This grid is sorted ascending, unlike the diametral grid.
-            DataGridView3.Sort(DataGridViewTextBoxColumn10, System.ComponentModel.ListSortDirection.Ascending)
+            ' This grid is sorted ascending by the number in column 7, unlike the diametral grid.
+            DataGridView3.Sort(Collections.Generic.Comparer(Of DataGridViewRow).Create(Function(x, y) Val(x.Cells(7).Value).CompareTo(Val(y.Cells(7).Value))))
         Next a2
 
         ''' Find the minimum and maximum value for lump   '''
-        Dim minmax2 As Integer
+        Dim minmax2 As Double
         Dim j2 As Integer
 
         ''' Find the minimum value for lump '''
@@ -318,11 +324,12 @@ Partial Public Class Form1
             End If
         Next j2
 
-        Dim k2 As Integer
+        Dim k2 As Double
 
         ''' Find the 2nd minimum value for lump '''
 
-        k2 = Val(TextBox15.Text)
+        ' As in the diametral search, k2 starts at the marker value, above every Is(50).
+        k2 = 10000
         Dim l2 As Integer
         For l2 = 0 To DataGridView3.Rows.Count - 2
             ' The same 10000 marker as in the diametral search keeps taken cells out of the
@@ -345,10 +352,9 @@ Partial Public Class Form1
 
         ''' Find the 2nd maximum value for lump '''
 
-        Dim k3 As Integer
-        ' k3 starts again from the largest value kept in TextBox15, so the second pass has its own
-        ' running value.
-        k3 = Val(TextBox15.Text)
+        Dim k3 As Double
+        ' k3 starts again from the marker value, so the second pass has its own running value.
+        k3 = 10000
         For l2 = 0 To DataGridView3.Rows.Count - 2
             If DataGridView3.Item(7, l2).Value = 0 Then
                 DataGridView3.Item(7, l2).Value = 10000
@@ -377,7 +383,7 @@ Partial Public Class Form1
         Next l2
 
         Dim sum2 As Double
-        If DataGridView3.Item(0, 0).Value > "" Then
+        If DataGridView3.Item(0, 0).Value > "" And DataGridView3.Rows.Count - 1 > 4 Then
             For Each row As DataGridViewRow In DataGridView3.Rows
                 sum2 += row.Cells(7).Value
             Next
@@ -389,9 +395,9 @@ Partial Public Class Form1
             TextBox626.Text = ""
         End If
 
-        ' The two means are added and then multiplied by K. Means of 2.0 and 2.5 with K = 22 give
-        ' 99.
-        TextBox5.Text = ((Val(TextBox626.Text) + Val(TextBox320.Text)) * Val(TextBox3.Text))
+        ' The mean Is(50) times K. With both tests entered their two means are averaged: means of
+        ' 2.0 and 2.5 with K = 22 give 49.5.
+        TextBox5.Text = ((Val(TextBox626.Text) + Val(TextBox320.Text)) / IIf(TextBox626.Text > "" And TextBox320.Text > "", 2, 1) * Val(TextBox3.Text))
 
         ' The gauge columns now hold converted forces. Switching to kN stops a second click from
         ' converting them again with the Tons or MPa factor.

@@ -72,9 +72,27 @@ Public Class CalculationTests
                    Assert.Equal({"You have selected that your gauge reading is in kN"}, Ui.Answering(AddressOf f.Button3.PerformClick))
                    Assert.Equal({"9", "8", "1", "2", "37", "8", "4.6"}, Texts(f.TextBox11, f.TextBox118, f.TextBox10, f.TextBox117, f.TextBox12, f.TextBox219, f.TextBox320))
                    Assert.Equal({"9", "9", "1", "1", "40", "8", "5.0"}, Texts(f.TextBox15, f.TextBox14, f.TextBox630, f.TextBox628, f.TextBox629, f.TextBox627, f.TextBox626))
-                   Assert.Equal("211.2", f.TextBox5.Text)
+                   Assert.Equal("105.6", f.TextBox5.Text)
                    Assert.Equal({"9.0", "8.0", "7.0", "6.0", "6.0", "5.0", "4.0", "4.0", "3.0", "2.0", "2.0", "1.0"},
                                 f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(4).Value)))
+               End Sub)
+    End Sub
+
+    ' Eleven equal diametral values above one low one, and lump Is(50) values with decimals.
+    <Fact>
+    Public Sub CalculateTakesOutEqualValuesAndValuesWithDecimals()
+        Ui.Run(Sub()
+                   Dim f = Ui.ShownForm1()
+                   For Each p In {"12.5", "12.5", "12.5", "12.5", "12.5", "12.5", "12.5", "12.5", "12.5", "12.5", "12.5", "2.5"}
+                       f.DataGridView1.Rows.Add("50", p)
+                   Next
+                   For Each p In {"11", "23", "6", "15", "3", "17", "12", "8", "21", "16", "5", "13"}
+                       f.DataGridView3.Rows.Add("50", "39.3", p)
+                   Next
+                   f.TextBox3.Text = "22"
+                   Ui.Answering(AddressOf f.Button3.PerformClick)
+                   Assert.Equal({"5", "5", "1", "5", "5.0"}, Texts(f.TextBox11, f.TextBox118, f.TextBox10, f.TextBox117, f.TextBox320))
+                   Assert.Equal({"9.2", "8.4", "1.2", "2", "4.9"}, Texts(f.TextBox15, f.TextBox14, f.TextBox630, f.TextBox628, f.TextBox626))
                End Sub)
     End Sub
 
