@@ -142,9 +142,15 @@ Partial Public Class Form1
         ' folder. The same sample name on the same date gives the same file.
         Dim filename As String = path + fname + sp + hiddendate + fext
 
-        ' CreateText overwrites an existing file of that name and throws if the folder does not
-        ' exist.
-        Dim outputfile As System.IO.StreamWriter = IO.File.CreateText(filename)
+        ' CreateText overwrites an existing file of that name. Where the folder does not exist, or
+        ' the name cannot be a file's, the reason is shown and nothing is saved.
+        Dim outputfile As System.IO.StreamWriter
+        Try
+            outputfile = IO.File.CreateText(filename)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
 
         ' Values go one per line in this fixed order. Hidden or unchecked fields still write a
         ' line, so later values keep their position.
@@ -391,9 +397,10 @@ Partial Public Class Form1
         '' PAGE NUMBER
         Dim PrintFont As Font
         PrintFont = New Font("Microsoft Sans Serif", 10, System.Drawing.GraphicsUnit.Point)
-        ' pagecount + 1 is the number of the page being drawn. The count rises only at the end of
-        ' the handler, and goes back to 0 after the last page, so each print starts at PAGE 1.
+        ' pagecount + 1 is the number of the page being drawn. The count rises only once the page
+        ' is drawn, and goes back to 0 after the last page, so each print starts at PAGE 1.
         e.Graphics.DrawString("PAGE " & pagecount + 1, PrintFont, Brushes.Black, 700, 1050)
+        PrintFont.Dispose()
 
         '' OBJECTS
         e.Graphics.DrawString(Me.Label24.Text, Me.Label24.Font, Brushes.Black, 308, 30)          'Label
@@ -442,7 +449,7 @@ Partial Public Class Form1
             format = New StringFormat(StringFormatFlags.NoWrap)
             format.Trimming = StringTrimming.EllipsisWord
 
-            For curLineIndex As Integer = mCurLine To Math.Min(mCurLine + linesPerPage, TextBox1.Lines.Length - 1)
+            For curLineIndex As Integer = mCurLine To Math.Min(mCurLine + linesPerPage - 1, TextBox1.Lines.Length - 1)
                 e.Graphics.DrawString(TextBox1.Lines(curLineIndex), MultiLinesPrintFont, Brushes.Black, _
                     New RectangleF(leftMargin, topMargin + (MultiLinesPrintFont.Height * (curLineIndex - mCurLine)), printWidth, MultiLinesPrintFont.Height), format)
             Next
@@ -457,8 +464,9 @@ Partial Public Class Form1
             Else
                 e.HasMorePages = True
             End If
-            ' Exit Sub returns before the fields below, the grid and the page count. With WordWrap
-            ' off, a page carries only the header lines and the text block.
+            ' Exit Sub returns before the fields below and the grid, so the page is counted here.
+            ' With WordWrap off, a page carries only the header lines and the text block.
+            pagecount = If(e.HasMorePages, pagecount + 1, 0)
             Exit Sub
         Else '' SOMEHOW IT NEEDS CHARACTER-BASED PRINTING.
             format = New StringFormat(StringFormatFlags.LineLimit)
@@ -468,9 +476,9 @@ Partial Public Class Form1
 
             ' Mid is 1-based, so Mid(text, mCurChar + 1) starts at the same character as
             ' Substring(mCurChar). characterRange comes back as the number of characters that fill
-            ' whole lines of the printable area.
+            ' whole lines of the notes box they are drawn into; the rest goes on the next page.
             e.Graphics.MeasureString(Mid(TextBox1.Text, mCurChar + 1), MultiLinesPrintFont, _
-                    New SizeF(CSng(printWidth), CSng(printHeight)), format, characterRange, linesFilled)
+                    New SizeF(rect.Width, rect.Height), format, characterRange, linesFilled)
 
             '' DETECT WHETHER OR NOT THERE IS NO SPACELESS STRING TOO LONG ENOUGH TO DISPLAY WITHIN THE PRINTABLE AREA.
             If (mCurChar + characterRange < TextBox1.Text.Length) AndAlso _
@@ -594,6 +602,7 @@ Partial Public Class Form1
             GxPrint.DrawLine(Pens.Black, Me.DataGridView1.Left, t + r.Height, (Me.DataGridView1.Width) * 1, t + r.Height)
             icount = icount + 1
         Next
+        fontbody.Dispose()
     End Sub
 
     Private Sub DrawGridViewRows3(ByVal GxPrint As Graphics)
@@ -622,6 +631,7 @@ Partial Public Class Form1
             GxPrint.DrawLine(Pens.Black, Me.DataGridView3.Left, t + r.Height, (Me.DataGridView3.Width) * 1, t + r.Height)
             icount = icount + 1
         Next
+        fontbody.Dispose()
     End Sub
 
     Private Sub DrawGridViewHeader1(ByVal GxPrint As Graphics)
@@ -640,6 +650,7 @@ Partial Public Class Form1
             LFT = LFT + (column.Width * 1)
         Next
         GxPrint.DrawLine(Pens.Black, Me.DataGridView1.Left, Y + Me.DataGridView1.Rows(0).Height, (Me.DataGridView1.Width) * 1, Y + Me.DataGridView1.Rows(0).Height)
+        fonthead.Dispose()
     End Sub
 
 
@@ -657,6 +668,7 @@ Partial Public Class Form1
             LFT = LFT + (column.Width * 1)
         Next
         GxPrint.DrawLine(Pens.Black, Me.DataGridView3.Left, Y + Me.DataGridView3.Rows(0).Height, (Me.DataGridView3.Width) * 1, Y + Me.DataGridView3.Rows(0).Height)
+        fonthead.Dispose()
     End Sub
 
 

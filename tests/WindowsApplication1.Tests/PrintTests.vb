@@ -44,6 +44,18 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub NotesLongerThanTheirBoxGoOnTheNextPage()
+        Ui.Run(Sub()
+                   Dim f = FilledForm1()
+                   f.TextBox1.Text = String.Join(vbCrLf, Enumerable.Range(1, 20).Select(Function(i) "Line " & i & " of the notes."))
+                   Dim pages As Integer = 0
+                   AddHandler f.PrintDocument1.PrintPage, Sub(sender, e) pages += 1
+                   FirstPage(f.PrintDocument1)
+                   Assert.True(pages > 1, "pages: " & pages)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ExitClosesTheMainWindow()
         Ui.Run(Sub()
                    Dim f = Ui.ShownForm1()

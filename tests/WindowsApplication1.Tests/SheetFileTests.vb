@@ -62,6 +62,16 @@ Public Class SheetFileTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SaveUnderANameThatCannotBeAFileSaysWhy()
+        Ui.Run(Sub()
+                   Dim f = Ui.ShownForm1()
+                   f.TextBox16.Text = "BH1/2"
+                   Assert.Contains("BH1/2", Assert.Single(Ui.Answering(AddressOf f.ToolStripButton1.PerformClick)))
+                   Assert.True(f.Visible)
+               End Sub)
+    End Sub
+
     ' What New and Clear both empty.
     Private Shared Sub AssertEmptied(ByVal f As Global.WindowsApplication1.Form1)
         Assert.All({f.TextBox8, f.TextBox1, f.TextBox3, f.TextBox4, f.TextBox11, f.TextBox10, f.TextBox12, f.TextBox5, f.TextBox15, f.TextBox14}, Sub(b) Assert.Equal("", b.Text))
