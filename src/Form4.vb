@@ -40,10 +40,11 @@ Public Class Form4
 
 
         ' Border, menu and Back button are hidden so the screen capture shows only the chart and
-        ' titles.
+        ' titles, and the window is painted again before the capture.
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
         MenuStrip1.Hide()
         Button1.Hide()
+        Me.Refresh()
 
         imagePath = "C:\Rock Engineering\Applications\Pointload Calculator\"
         imageClient = Form1.TextBox16.Text
@@ -58,19 +59,26 @@ Public Class Form4
         bm1 = New Bitmap(Me.Width, Me.Height)
         gr1 = Graphics.FromImage(bm1)
 
-        ' This copies whatever is on screen at the form's position, so the window must be visible
-        ' and not covered.
-        gr1.CopyFromScreen(Me.Location, New Point(0, 0), Me.Size)
-        bm1.Save(image_filename, Imaging.ImageFormat.Jpeg)
+        Try
+            Try
+                ' This copies whatever is on screen at the form's position, so the window must be
+                ' visible and not covered.
+                gr1.CopyFromScreen(Me.Location, New Point(0, 0), Me.Size)
+                bm1.Save(image_filename, Imaging.ImageFormat.Jpeg)
+            Finally
+                If Not (gr1 Is Nothing) Then gr1.Dispose()
+                If Not (bm1 Is Nothing) Then bm1.Dispose()
+                save_dlg.Dispose()
+            End Try
 
-
-        If Not (gr1 Is Nothing) Then gr1.Dispose()
-        If Not (bm1 Is Nothing) Then bm1.Dispose()
-        save_dlg.Dispose()
-
-        Dim image_printer As New ImagePrinter
-        ' ImagePrinter disposes this image after drawing the page.
-        image_printer.PrintImage(Image.FromFile(image_filename))
+            Dim image_printer As New ImagePrinter
+            ' ImagePrinter disposes this image after drawing the page.
+            image_printer.PrintImage(Image.FromFile(image_filename))
+        Catch ex As Exception
+            ' A graph that cannot be saved or printed says why and where; the window is restored
+            ' below.
+            MsgBox(ex.Message & vbCrLf & image_filename)
+        End Try
 
         MenuStrip1.Show()
         Button1.Show()
@@ -88,10 +96,13 @@ Public Class Form4
         Dim bm1 As Bitmap = Nothing
         Dim gr1 As Graphics = Nothing
         Dim save_dlg As New SaveFileDialog
+        ' A graph that cannot be saved says why and where instead.
+        Dim message As String = "Graph successfully saved!"
 
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
         MenuStrip1.Hide()
         Button1.Hide()
+        Me.Refresh()
 
 
         imagePath = "C:\Rock Engineering\Applications\Pointload Calculator\"
@@ -104,16 +115,20 @@ Public Class Form4
         bm1 = New Bitmap(Me.Width, Me.Height)
         gr1 = Graphics.FromImage(bm1)
 
-        gr1.CopyFromScreen(Me.Location, New Point(0, 0), Me.Size)
-        bm1.Save(image_filename, Imaging.ImageFormat.Jpeg)
-
-        If Not (gr1 Is Nothing) Then gr1.Dispose()
-        If Not (bm1 Is Nothing) Then bm1.Dispose()
-        save_dlg.Dispose()
+        Try
+            gr1.CopyFromScreen(Me.Location, New Point(0, 0), Me.Size)
+            bm1.Save(image_filename, Imaging.ImageFormat.Jpeg)
+        Catch ex As Exception
+            message = ex.Message & vbCrLf & image_filename
+        Finally
+            If Not (gr1 Is Nothing) Then gr1.Dispose()
+            If Not (bm1 Is Nothing) Then bm1.Dispose()
+            save_dlg.Dispose()
+        End Try
 
         MenuStrip1.Show()
         Button1.Show()
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
-        MsgBox("Graph successfully saved!")
+        MsgBox(message)
     End Sub
 End Class

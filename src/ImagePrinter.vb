@@ -22,8 +22,17 @@ Public Class ImagePrinter
         _document = New Printing.PrintDocument
         AddEventHandlers(_document)
         _image = img
-        ' Print raises PrintPage before it returns, so _image must be set first.
-        _document.Print()
+        ' Print raises PrintPage before it returns, so _image must be set first. A print that
+        ' fails before its page is drawn is released here as the page handler releases it.
+        Try
+            _document.Print()
+        Finally
+            If Me.IsBusy Then
+                Me.RemoveEventHandlers(_document)
+                _document = Nothing
+                _image.Dispose()
+            End If
+        End Try
     End Sub
 
     Private Sub AddEventHandlers(ByRef document As Printing.PrintDocument)

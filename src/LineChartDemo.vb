@@ -31,10 +31,11 @@ Public Class LineChartDemo
 
     Private Sub PrintToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles PrintToolStripMenuItem1.Click
         ' Border, menu and Back button are hidden so the capture shows only the chart; all are
-        ' restored afterwards.
+        ' restored afterwards, and the window is painted again before the capture.
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
         MenuStrip1.Hide()
         Button1.Hide()
+        Me.Refresh()
 
         Dim fileType As String
         Dim Image As Bitmap = Nothing
@@ -57,24 +58,32 @@ Public Class LineChartDemo
         Image = New Bitmap(Me.Width, Me.Height)
         Graphics = Graphics.FromImage(Image)
 
-        ' Captures the screen area the form covers, so any window overlapping it also ends up in
-        ' the image.
-        Graphics.CopyFromScreen(Me.Location, New Point(0, 0), Me.Size)
+        Try
+            Try
+                ' Captures the screen area the form covers, so any window overlapping it also ends
+                ' up in the image.
+                Graphics.CopyFromScreen(Me.Location, New Point(0, 0), Me.Size)
 
-        Image.Save(FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+                Image.Save(FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            Finally
+                If Graphics IsNot Nothing Then
+                    Graphics.Dispose()
+                End If
 
-        If Graphics IsNot Nothing Then
-            Graphics.Dispose()
-        End If
+                If Image IsNot Nothing Then
+                    Image.Dispose()
+                End If
+                SaveFile.Dispose()
+            End Try
 
-        If Image IsNot Nothing Then
-            Image.Dispose()
-        End If
-        SaveFile.Dispose()
-
-        Dim p As New ImagePrinter
-        ' Prints the file just written, because the bitmap has already been disposed.
-        p.PrintImage(System.Drawing.Image.FromFile(FileName))
+            Dim p As New ImagePrinter
+            ' Prints the file just written, because the bitmap has already been disposed.
+            p.PrintImage(System.Drawing.Image.FromFile(FileName))
+        Catch ex As Exception
+            ' A graph that cannot be saved or printed says why and where; the window is restored
+            ' below.
+            MsgBox(ex.Message + vbCrLf + FileName)
+        End Try
 
         MenuStrip1.Show()
         Button1.Show()
@@ -86,6 +95,7 @@ Public Class LineChartDemo
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
         MenuStrip1.Hide()
         Button1.Hide()
+        Me.Refresh()
 
         Dim fileType As String
         Dim Image As Bitmap = Nothing
@@ -94,6 +104,8 @@ Public Class LineChartDemo
         Dim fileFolder As String
         Dim FileBoreNumber As String
         Dim FileName As String
+        ' A graph that cannot be saved says why and where instead.
+        Dim message As String = "Graph successfully saved!"
 
         Dim SaveFile As New SaveFileDialog
 
@@ -106,25 +118,29 @@ Public Class LineChartDemo
         Image = New Bitmap(Me.Width, Me.Height)
         Graphics = Graphics.FromImage(Image)
 
-        Graphics.CopyFromScreen(Me.Location, New Point(0, 0), Me.Size)
+        Try
+            Graphics.CopyFromScreen(Me.Location, New Point(0, 0), Me.Size)
 
-        Image.Save(FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            Image.Save(FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+        Catch ex As Exception
+            message = ex.Message + vbCrLf + FileName
+        Finally
+            If Graphics IsNot Nothing Then
+                Graphics.Dispose()
+            End If
 
-        If Graphics IsNot Nothing Then
-            Graphics.Dispose()
-        End If
-
-        If Image IsNot Nothing Then
-            Image.Dispose()
-        End If
-        SaveFile.Dispose()
+            If Image IsNot Nothing Then
+                Image.Dispose()
+            End If
+            SaveFile.Dispose()
+        End Try
 
         MenuStrip1.Show()
         Button1.Show()
 
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
 
-        MsgBox("Graph successfully saved!")
+        MsgBox(message)
 
     End Sub
 End Class

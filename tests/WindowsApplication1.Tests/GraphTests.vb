@@ -81,14 +81,31 @@ Public Class GraphTests
                    Dim graph = OpenGraph(lump)
                    MenuItem(graph, "Print").PerformClick()
                    File.Delete(Jpeg(lump))
-                   Assert.Equal(FormBorderStyle.Sizable, graph.FormBorderStyle)
-                   Assert.True(Ui.Controls(graph).OfType(Of MenuStrip)().Single().Visible)
-                   Assert.True(Ui.Controls(graph).OfType(Of Button)().Single().Visible)
+                   AssertRestored(graph)
                End Sub)
         Dim stopAt As Date = Now.AddSeconds(30)
         While Now < stopAt AndAlso (Not Directory.Exists(pdfs) OrElse Directory.GetFiles(pdfs).Length = before)
             Threading.Thread.Sleep(200)
         End While
         Assert.Equal(before + 1, Directory.GetFiles(pdfs).Length)
+    End Sub
+
+    ' Border, menu and Back button are back after a Save or Print.
+    Private Shared Sub AssertRestored(ByVal graph As Form)
+        Assert.Equal(FormBorderStyle.Sizable, graph.FormBorderStyle)
+        Assert.True(Ui.Controls(graph).OfType(Of MenuStrip)().Single().Visible)
+        Assert.True(Ui.Controls(graph).OfType(Of Button)().Single().Visible)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAndPrintUnderANameThatCannotBeAFileSayWhyAndRestoreTheWindow()
+        Ui.Run(Sub()
+                   Dim graph = OpenGraph(False)
+                   MyProject.Forms.Form1.TextBox16.Text = "BH7/2"
+                   For Each item In {"Save", "Print"}
+                       Assert.Contains("BH7/2", Assert.Single(Ui.Answering(AddressOf MenuItem(graph, item).PerformClick)))
+                       AssertRestored(graph)
+                   Next
+               End Sub)
     End Sub
 End Class
