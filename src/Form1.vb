@@ -118,9 +118,9 @@ Partial Public Class Form1
             ' Size correction (D/50)^0.45, rounded to one decimal. D = 50 gives 1.0; D = 25 gives
             ' 0.732, shown as 0.7.
             DataGridView1.Item(3, i).Value = Format((Val(DataGridView1.Item(0, i).Value) / 50) ^ 0.45, "0.0")
-            ' Rounded to one decimal, as the rebuilt column below, and kept as a number, so the sort
-            ' and the search compare numbers and the values taken out are those summed. The search
-            ' below uses 0 and 10000 in this column as markers, and the loop further down rebuilds it.
+            ' Rounded to one decimal, as the rebuilt column below, and kept as a number, so the
+            ' search compares numbers and the values taken out are those summed. The search below
+            ' uses 0 and 10000 in this column as markers, and the loop further down rebuilds it.
             DataGridView1.Item(4, i).Value = Val(Format(Val(DataGridView1.Item(2, i).Value) * Val(DataGridView1.Item(3, i).Value), "0.0"))
         Next i
 
