@@ -1,7 +1,7 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "OpenFileDialogSave"
+#Region "OpenFileDialog"
     ''' <summary>
     ''' Loads a session saved as plain text, one value per line at fixed positions. The header
     ''' fields come from the 2nd to the 18th line, the test type from the 19th or 20th, and

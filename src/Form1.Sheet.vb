@@ -136,11 +136,11 @@ Partial Public Class Form1
         Dim fname As String = Me.TextBox16.Text
         Dim fext As String
         Dim sp As String = " "
-        Dim hiddendate As String = Me.DateTimePicker1.Text
+        Dim fdate As String = Me.DateTimePicker1.Text
         fext = ".txt"
         ' The name is TextBox16, a space, the date picker's text and ".txt" under the fixed
         ' folder. The same sample name on the same date gives the same file.
-        Dim filename As String = path + fname + sp + hiddendate + fext
+        Dim filename As String = path + fname + sp + fdate + fext
 
         ' CreateText overwrites an existing file of that name. Where the folder does not exist, or
         ' the name cannot be a file's, the reason is shown and nothing is saved.

@@ -139,13 +139,13 @@ Partial Public Class Form1
         Dim minmax As Double
         Dim j As Integer
 
-        ''' Find the minimum value for diametral '''
+        ''' Find the maximum value for diametral '''
 
         minmax = "0" 'I used minmax as minimum and maximum variable name.
 
         For j = 0 To DataGridView1.Rows.Count - 2
 
-            ' Despite the heading, this keeps the largest value in TextBox11 and sets its cell to 0.
+            ' This keeps the largest value in TextBox11 and sets its cell to 0.
             ' The grid is sorted descending, so only the first row raises the running value. The
             ' scan stops at the last sample row, before the new-row placeholder.
             If DataGridView1.Item(4, j).Value > minmax Then
@@ -158,7 +158,7 @@ Partial Public Class Form1
             End If
         Next j
 
-        ''' Find the maximum value for diametral '''
+        ''' Find the 2nd maximum value for diametral '''
         minmax = "0" 'I used minmax as minimum and maximum variable name.
 
         ' Cells already set to 0 cannot win, so this pass stores the largest value left in
@@ -177,7 +177,7 @@ Partial Public Class Form1
 
         Dim k As Double
 
-        ''' Find the 2nd minimum value for diametral '''
+        ''' Find the minimum value for diametral '''
 
         ' k starts at the marker value, above every Is(50), so the smallest remaining is found even
         ' when it equals the largest.
@@ -204,7 +204,7 @@ Partial Public Class Form1
             End If
         Next l
 
-        ''' Find the 2nd maximum value for diametral '''
+        ''' Find the 2nd minimum value for diametral '''
 
         k = 10000
         ' This pass repeats the one above. Cells zeroed there become 10000, so it finds the next
@@ -292,7 +292,7 @@ Partial Public Class Form1
         Dim minmax2 As Double
         Dim j2 As Integer
 
-        ''' Find the minimum value for lump '''
+        ''' Find the maximum value for lump '''
 
         minmax2 = "0" 'I used minmax as minimum and maximum variable name.
 
@@ -309,7 +309,7 @@ Partial Public Class Form1
             End If
         Next j2
 
-        ''' Find the maximum value for lump '''
+        ''' Find the 2nd maximum value for lump '''
         minmax2 = "0" 'I used minmax as minimum and maximum variable name.
 
         For j2 = DataGridView3.Rows.Count - 2 To 0 Step -1
@@ -326,7 +326,7 @@ Partial Public Class Form1
 
         Dim k2 As Double
 
-        ''' Find the 2nd minimum value for lump '''
+        ''' Find the minimum value for lump '''
 
         ' As in the diametral search, k2 starts at the marker value, above every Is(50).
         k2 = 10000
@@ -350,7 +350,7 @@ Partial Public Class Form1
             End If
         Next l2
 
-        ''' Find the 2nd maximum value for lump '''
+        ''' Find the 2nd minimum value for lump '''
 
         Dim k3 As Double
         ' k3 starts again from the marker value, so the second pass has its own running value.

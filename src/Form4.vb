@@ -32,7 +32,7 @@ Public Class Form4
         Dim image_type As String
         Dim imagetime As String
         Dim imagePath As String
-        Dim imageClient As String
+        Dim imageBoreNumber As String
         Dim image_filename As String
         Dim bm1 As Bitmap = Nothing
         Dim gr1 As Graphics = Nothing
@@ -47,13 +47,13 @@ Public Class Form4
         Me.Refresh()
 
         imagePath = "C:\Rock Engineering\Applications\Pointload Calculator\"
-        imageClient = Form1.TextBox16.Text
+        imageBoreNumber = Form1.TextBox16.Text
         Dim image_fileName2 As String = "Lump Graph"
         imagetime = Form1.DateTimePicker1.Text
         image_type = ".jpg"
-        ' The parts are joined with no separators, e.g. client "Site A" gives "Site ALump Graph"
+        ' The parts are joined with no separators, e.g. borehole "BH7" gives "BH7Lump Graph"
         ' plus the picker's date text and ".jpg".
-        image_filename = imagePath & imageClient & image_fileName2 & imagetime & image_type
+        image_filename = imagePath & imageBoreNumber & image_fileName2 & imagetime & image_type
 
 
         bm1 = New Bitmap(Me.Width, Me.Height)
@@ -91,7 +91,7 @@ Public Class Form4
         Dim image_type As String
         Dim imagetime As String
         Dim imagePath As String
-        Dim imageClient As String
+        Dim imageBoreNumber As String
         Dim image_filename As String
         Dim bm1 As Bitmap = Nothing
         Dim gr1 As Graphics = Nothing
@@ -106,11 +106,11 @@ Public Class Form4
 
 
         imagePath = "C:\Rock Engineering\Applications\Pointload Calculator\"
-        imageClient = Form1.TextBox16.Text
+        imageBoreNumber = Form1.TextBox16.Text
         Dim image_fileName2 As String = "Lump Graph"
         imagetime = Form1.DateTimePicker1.Text
         image_type = ".jpg"
-        image_filename = imagePath & imageClient & image_fileName2 & imagetime & image_type
+        image_filename = imagePath & imageBoreNumber & image_fileName2 & imagetime & image_type
 
         bm1 = New Bitmap(Me.Width, Me.Height)
         gr1 = Graphics.FromImage(bm1)

@@ -40,7 +40,7 @@ Public Class LineChartDemo
         Dim fileType As String
         Dim Image As Bitmap = Nothing
         Dim Graphics As Graphics = Nothing
-        Dim fileDateDiameter As String
+        Dim fileDate As String
         Dim fileFolder As String
         Dim FileBoreNumber As String
         Dim FileName As String
@@ -49,11 +49,11 @@ Public Class LineChartDemo
 
         fileFolder = "C:\Rock Engineering\Applications\Pointload Calculator\"
         FileBoreNumber = Form1.TextBox16.Text
-        fileDateDiameter = Form1.DateTimePicker1.Text
+        fileDate = Form1.DateTimePicker1.Text
         fileType = ".jpg"
         ' Parts are joined without separators: folder, bore number, "Diametral Graph", then the
         ' date picker's text.
-        FileName = fileFolder + FileBoreNumber + "Diametral Graph" + fileDateDiameter + fileType
+        FileName = fileFolder + FileBoreNumber + "Diametral Graph" + fileDate + fileType
 
         Image = New Bitmap(Me.Width, Me.Height)
         Graphics = Graphics.FromImage(Image)
@@ -100,7 +100,7 @@ Public Class LineChartDemo
         Dim fileType As String
         Dim Image As Bitmap = Nothing
         Dim Graphics As Graphics = Nothing
-        Dim fileDateDiameter As String
+        Dim fileDate As String
         Dim fileFolder As String
         Dim FileBoreNumber As String
         Dim FileName As String
@@ -111,9 +111,9 @@ Public Class LineChartDemo
 
         fileFolder = "C:\Rock Engineering\Applications\Pointload Calculator\"
         FileBoreNumber = Form1.TextBox16.Text
-        fileDateDiameter = Form1.DateTimePicker1.Text
+        fileDate = Form1.DateTimePicker1.Text
         fileType = ".jpg"
-        FileName = fileFolder + FileBoreNumber + "Diametral Graph" + fileDateDiameter + fileType
+        FileName = fileFolder + FileBoreNumber + "Diametral Graph" + fileDate + fileType
 
         Image = New Bitmap(Me.Width, Me.Height)
         Graphics = Graphics.FromImage(Image)
