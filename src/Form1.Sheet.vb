@@ -231,14 +231,14 @@ Partial Public Class Form1
                     If Me.DataGridView1.Columns(cell.OwningColumn.Index).Visible Then
                         If cell.OwningColumn.Index = (Me.DataGridView1.Columns.Count - 1) Then
                             If (cell.Value IsNot Nothing) Then
-                                outputfile.WriteLine((cell.Value.ToString))
+                                outputfile.WriteLine(cell.Value.ToString)
                             Else
                                 outputfile.WriteLine("")
                             End If
                         ElseIf (cell.Value IsNot Nothing) Then
-                            outputfile.Write((cell.Value.ToString + "  "))
+                            outputfile.Write(cell.Value.ToString + "  ")
                         Else
-                            outputfile.Write("" + "  ")
+                            outputfile.Write("  ")
                         End If
                     End If
                 Next
@@ -263,14 +263,14 @@ Partial Public Class Form1
                     If Me.DataGridView3.Columns(cell.OwningColumn.Index).Visible Then
                         If cell.OwningColumn.Index = (Me.DataGridView3.Columns.Count - 1) Then
                             If (cell.Value IsNot Nothing) Then
-                                outputfile.WriteLine((cell.Value.ToString))
+                                outputfile.WriteLine(cell.Value.ToString)
                             Else
                                 outputfile.WriteLine("")
                             End If
                         ElseIf (cell.Value IsNot Nothing) Then
-                            outputfile.Write((cell.Value.ToString + "  "))
+                            outputfile.Write(cell.Value.ToString + "  ")
                         Else
-                            outputfile.Write("" + "  ")
+                            outputfile.Write("  ")
                         End If
                     End If
                 Next
@@ -587,7 +587,6 @@ Partial Public Class Form1
             jj = 0
             LeftX = Me.DataGridView1.Left
             For Each cell As DataGridViewCell In r.Cells
-                LeftX = (LeftX * 1)
                 cellval = String.Empty
                 ' Only DBNull is turned into an empty string. Other values, including Nothing, are
                 ' passed to DrawString as they are.
@@ -599,7 +598,7 @@ Partial Public Class Form1
                 LeftX = LeftX + (Me.DataGridView1.Columns(jj).Width)
                 jj = jj + 1
             Next
-            GxPrint.DrawLine(Pens.Black, Me.DataGridView1.Left, t + r.Height, (Me.DataGridView1.Width) * 1, t + r.Height)
+            GxPrint.DrawLine(Pens.Black, Me.DataGridView1.Left, t + r.Height, Me.DataGridView1.Width, t + r.Height)
             icount = icount + 1
         Next
         fontbody.Dispose()
@@ -618,7 +617,6 @@ Partial Public Class Form1
             jj = 0
             LeftX = Me.DataGridView3.Left
             For Each cell As DataGridViewCell In r.Cells
-                LeftX = (LeftX * 1)
                 cellval = String.Empty
                 If Not (IsDBNull(cell.Value)) Then
                     cellval = cell.Value
@@ -628,7 +626,7 @@ Partial Public Class Form1
                 LeftX = LeftX + (Me.DataGridView3.Columns(jj).Width)
                 jj = jj + 1
             Next
-            GxPrint.DrawLine(Pens.Black, Me.DataGridView3.Left, t + r.Height, (Me.DataGridView3.Width) * 1, t + r.Height)
+            GxPrint.DrawLine(Pens.Black, Me.DataGridView3.Left, t + r.Height, Me.DataGridView3.Width, t + r.Height)
             icount = icount + 1
         Next
         fontbody.Dispose()
@@ -647,9 +645,9 @@ Partial Public Class Form1
             ' Rows(0).Height sets the header height, so the grid needs at least one row when
             ' printing.
             GxPrint.DrawLine(Pens.Black, LFT, Y, LFT, Y + Me.DataGridView1.Rows(0).Height)
-            LFT = LFT + (column.Width * 1)
+            LFT = LFT + column.Width
         Next
-        GxPrint.DrawLine(Pens.Black, Me.DataGridView1.Left, Y + Me.DataGridView1.Rows(0).Height, (Me.DataGridView1.Width) * 1, Y + Me.DataGridView1.Rows(0).Height)
+        GxPrint.DrawLine(Pens.Black, Me.DataGridView1.Left, Y + Me.DataGridView1.Rows(0).Height, Me.DataGridView1.Width, Y + Me.DataGridView1.Rows(0).Height)
         fonthead.Dispose()
     End Sub
 
@@ -665,9 +663,9 @@ Partial Public Class Form1
             xdrawings = column.HeaderText
             GxPrint.DrawString(xdrawings, fonthead, Brushes.Black, LFT, Y)
             GxPrint.DrawLine(Pens.Black, LFT, Y, LFT, Y + Me.DataGridView3.Rows(0).Height)
-            LFT = LFT + (column.Width * 1)
+            LFT = LFT + column.Width
         Next
-        GxPrint.DrawLine(Pens.Black, Me.DataGridView3.Left, Y + Me.DataGridView3.Rows(0).Height, (Me.DataGridView3.Width) * 1, Y + Me.DataGridView3.Rows(0).Height)
+        GxPrint.DrawLine(Pens.Black, Me.DataGridView3.Left, Y + Me.DataGridView3.Rows(0).Height, Me.DataGridView3.Width, Y + Me.DataGridView3.Rows(0).Height)
         fonthead.Dispose()
     End Sub
 

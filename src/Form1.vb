@@ -141,7 +141,7 @@ Partial Public Class Form1
 
         ''' Find the maximum value for diametral '''
 
-        minmax = "0" 'I used minmax as minimum and maximum variable name.
+        minmax = 0 'I used minmax as minimum and maximum variable name.
 
         For j = 0 To DataGridView1.Rows.Count - 2
 
@@ -159,7 +159,7 @@ Partial Public Class Form1
         Next j
 
         ''' Find the 2nd maximum value for diametral '''
-        minmax = "0" 'I used minmax as minimum and maximum variable name.
+        minmax = 0 'I used minmax as minimum and maximum variable name.
 
         ' Cells already set to 0 cannot win, so this pass stores the largest value left in
         ' TextBox118.
@@ -294,7 +294,7 @@ Partial Public Class Form1
 
         ''' Find the maximum value for lump '''
 
-        minmax2 = "0" 'I used minmax as minimum and maximum variable name.
+        minmax2 = 0 'I used minmax as minimum and maximum variable name.
 
         For j2 = DataGridView3.Rows.Count - 2 To 0 Step -1
             ' This grid is sorted ascending, so the two largest are searched from the last sample
@@ -310,7 +310,7 @@ Partial Public Class Form1
         Next j2
 
         ''' Find the 2nd maximum value for lump '''
-        minmax2 = "0" 'I used minmax as minimum and maximum variable name.
+        minmax2 = 0 'I used minmax as minimum and maximum variable name.
 
         For j2 = DataGridView3.Rows.Count - 2 To 0 Step -1
 
@@ -411,18 +411,18 @@ Partial Public Class Form1
             MsgBox("The minimum number of samples to be tested is 10")
             ' NumericUpDown1 has a floor of 10 but no ceiling. NumericUpDown3 also has a cap of
             ' 100.
-            NumericUpDown1.Value = "10"
+            NumericUpDown1.Value = 10
         End If
     End Sub
 
     Private Sub NumericUpDown3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown3.ValueChanged
         If NumericUpDown3.Value < 10 Then
             MsgBox("The minimum number of samples to be tested is 10")
-            NumericUpDown3.Value = "10"
+            NumericUpDown3.Value = 10
         End If
         If NumericUpDown3.Value > 100 Then
             MsgBox("The maximum number of samples to be tested is 100")
-            NumericUpDown3.Value = "100"
+            NumericUpDown3.Value = 100
         End If
     End Sub
 
