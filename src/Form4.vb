@@ -8,11 +8,9 @@ Public Class Form4
     Private Sub Form4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         For i As Integer = 0 To Form1.DataGridView3.Rows.Count - 1
-            For j As Integer = 0 To 0
-                ' Val turns an empty or non-numeric cell into 0, so such rows still plot as a zero
-                ' point rather than being skipped.
-                Chart1.Series("Lump").Points.AddY(Val(Form1.DataGridView3.Item(7, i).Value))
-            Next
+            ' Val turns an empty or non-numeric cell into 0, so such rows still plot as a zero
+            ' point rather than being skipped.
+            Chart1.Series("Lump").Points.AddY(Val(Form1.DataGridView3.Item(7, i).Value))
             Chart1.Series("Lump").ChartType = DataVisualization.Charting.SeriesChartType.Line
             Chart1.Series("Lump").IsValueShownAsLabel = True
             Chart1.ChartAreas("ChartArea1").AxisX.IsMarginVisible = True
@@ -36,7 +34,6 @@ Public Class Form4
         Dim image_filename As String
         Dim bm1 As Bitmap = Nothing
         Dim gr1 As Graphics = Nothing
-        Dim save_dlg As New SaveFileDialog
 
 
         ' Border, menu and Back button are hidden so the screen capture shows only the chart and
@@ -68,7 +65,6 @@ Public Class Form4
             Finally
                 If Not (gr1 Is Nothing) Then gr1.Dispose()
                 If Not (bm1 Is Nothing) Then bm1.Dispose()
-                save_dlg.Dispose()
             End Try
 
             Dim image_printer As New ImagePrinter
@@ -95,7 +91,6 @@ Public Class Form4
         Dim image_filename As String
         Dim bm1 As Bitmap = Nothing
         Dim gr1 As Graphics = Nothing
-        Dim save_dlg As New SaveFileDialog
         ' A graph that cannot be saved says why and where instead.
         Dim message As String = "Graph successfully saved!"
 
@@ -123,7 +118,6 @@ Public Class Form4
         Finally
             If Not (gr1 Is Nothing) Then gr1.Dispose()
             If Not (bm1 Is Nothing) Then bm1.Dispose()
-            save_dlg.Dispose()
         End Try
 
         MenuStrip1.Show()

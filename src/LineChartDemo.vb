@@ -7,13 +7,8 @@ Public Class LineChartDemo
     Private Sub LineChartDemo_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim A As Integer = 0
         For A = 0 To Form1.DataGridView1.Rows.Count - 1
-            Dim b As Integer = 0
-            ' The body runs exactly once per row, since the condition fails after the first pass.
-            Do
-                ' Column 4 holds the plotted value; Val turns non-numeric text into 0.
-                Chart1.Series("Diametral").Points.AddY(Val(Form1.DataGridView1.Item(4, A).Value))
-                b += 1
-            Loop While b <= (0)
+            ' Column 4 holds the plotted value; Val turns non-numeric text into 0.
+            Chart1.Series("Diametral").Points.AddY(Val(Form1.DataGridView1.Item(4, A).Value))
 
             ' Set inside the loop, so with no rows these are never applied.
             Chart1.Series("Diametral").ChartType = DataVisualization.Charting.SeriesChartType.Line
@@ -45,8 +40,6 @@ Public Class LineChartDemo
         Dim FileBoreNumber As String
         Dim FileName As String
 
-        Dim SaveFile As New SaveFileDialog
-
         fileFolder = "C:\Rock Engineering\Applications\Pointload Calculator\"
         FileBoreNumber = Form1.TextBox16.Text
         fileDate = Form1.DateTimePicker1.Text
@@ -73,7 +66,6 @@ Public Class LineChartDemo
                 If Image IsNot Nothing Then
                     Image.Dispose()
                 End If
-                SaveFile.Dispose()
             End Try
 
             Dim p As New ImagePrinter
@@ -107,8 +99,6 @@ Public Class LineChartDemo
         ' A graph that cannot be saved says why and where instead.
         Dim message As String = "Graph successfully saved!"
 
-        Dim SaveFile As New SaveFileDialog
-
         fileFolder = "C:\Rock Engineering\Applications\Pointload Calculator\"
         FileBoreNumber = Form1.TextBox16.Text
         fileDate = Form1.DateTimePicker1.Text
@@ -132,7 +122,6 @@ Public Class LineChartDemo
             If Image IsNot Nothing Then
                 Image.Dispose()
             End If
-            SaveFile.Dispose()
         End Try
 
         MenuStrip1.Show()
